@@ -26,12 +26,12 @@ Public Class License
     End Property
 
     ''' <summary>
-    ''' This returns True for every argument, including "", so every caller treats any key, or no
-    ''' key, as licensed.
+    ''' True when the key passes CheckKey. An empty argument stands for the stored key.
     ''' </summary>
     Public Shared ReadOnly Property Check(Optional ByVal sLicenseKey As String = "") As Boolean
         Get
-            Return True
+            If sLicenseKey = "" Then sLicenseKey = Key
+            Return CheckKey(sLicenseKey)
         End Get
     End Property
     Private Shared Function CheckKey(ByVal sLicenseKey As String) As Boolean

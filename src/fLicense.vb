@@ -3,6 +3,7 @@ Public Class fLicense
 
     Private Sub buttonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonOK.Click
         If License.Check(txtLicenseKey.Text) Then
+            License.Key = txtLicenseKey.Text
             MsgBox("Thank you for purchasing Contotom!", MsgBoxStyle.Information)
             Close()
         Else
@@ -26,7 +27,7 @@ Public Class fLicense
 
     Private Sub fLicense_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mMain.SetTexts()
-        ' Check("") is always True, so the stored key is always shown and the box is locked.
+        ' A valid stored key is shown and locked; otherwise the box is left empty for a new key.
         If License.Check("") = True Then
             txtLicenseKey.Text = License.Key
             txtLicenseKey.ReadOnly = True

@@ -38,6 +38,7 @@ Partial Class fMain
         Me.buttonStart = New System.Windows.Forms.Button
         Me.buttonOpen = New System.Windows.Forms.Button
         Me.buttonCheckUpdate = New System.Windows.Forms.Button
+        Me.buttonLicense = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'OpenFileDialog1
@@ -176,12 +177,23 @@ Partial Class fMain
         Me.buttonCheckUpdate.Text = "Check Update"
         Me.buttonCheckUpdate.UseVisualStyleBackColor = True
         '
+        'buttonLicense
+        '
+        Me.buttonLicense.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.buttonLicense.Location = New System.Drawing.Point(93, 12)
+        Me.buttonLicense.Name = "buttonLicense"
+        Me.buttonLicense.Size = New System.Drawing.Size(75, 23)
+        Me.buttonLicense.TabIndex = 16
+        Me.buttonLicense.Text = "License"
+        Me.buttonLicense.UseVisualStyleBackColor = True
+        '
         'fMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.LightSteelBlue
         Me.ClientSize = New System.Drawing.Size(406, 189)
+        Me.Controls.Add(Me.buttonLicense)
         Me.Controls.Add(Me.buttonCheckUpdate)
         Me.Controls.Add(Me.buttonOpen)
         Me.Controls.Add(Me.buttonStart)
@@ -223,5 +235,6 @@ Partial Class fMain
     Friend WithEvents buttonStart As System.Windows.Forms.Button
     Friend WithEvents buttonOpen As System.Windows.Forms.Button
     Friend WithEvents buttonCheckUpdate As System.Windows.Forms.Button
+    Friend WithEvents buttonLicense As System.Windows.Forms.Button
 
 End Class

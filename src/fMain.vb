@@ -115,7 +115,7 @@ Public Class fMain
     End Sub
 
     Private Sub buttonStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonStart.Click
-        ' A failed license check only shows a notice. The transfer below still runs.
+        ' A failed license check shows a notice. The transfer below still runs, limited to 30 contacts.
         If License.Check("") = False Then
             MsgBox("The number of contacts to be transferred is limited to 30 in the trial version.", MsgBoxStyle.Information)
         End If
@@ -141,6 +141,7 @@ Public Class fMain
             Me.buttonOpen.Enabled = False
             Me.buttonHelp.Enabled = False
             Me.buttonCheckUpdate.Enabled = False
+            Me.buttonLicense.Enabled = False
             Me.labelTransferStatus.ForeColor = Color.White
             Me.labelTransferStatus.Text = "Please Wait..."
             ' Repaints "Please Wait..." before the blocking call.
@@ -155,6 +156,7 @@ Public Class fMain
             Me.buttonOpen.Enabled = True
             Me.buttonHelp.Enabled = True
             Me.buttonCheckUpdate.Enabled = True
+            Me.buttonLicense.Enabled = True
 
         Catch ex As Exception
             MsgBox("Error occurred." & vbCrLf & ex.ToString(), MsgBoxStyle.Critical)
@@ -183,6 +185,10 @@ Public Class fMain
         Catch ex As Exception
             MsgBox("Error occurred." & vbCrLf & ex.ToString(), MsgBoxStyle.Critical)
         End Try
+    End Sub
+
+    Private Sub buttonLicense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonLicense.Click
+        fLicense.ShowDialog()
     End Sub
 
     Private Sub buttonCheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCheckUpdate.Click

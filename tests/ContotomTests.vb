@@ -22,7 +22,7 @@ Public Class ContotomTests
     <Fact>
     Public Sub MainWindowTitleCarriesTheVersion()
         MainForm.Show()
-        Assert.StartsWith("Contotom " & Global.Contotom.General.AppVersion, MainForm.Text)
+        Assert.Equal("Contotom " & Global.Contotom.General.AppVersion & " (Trial)", MainForm.Text)
         Assert.False(MainForm.buttonStart.Enabled)
         Assert.Equal("", MainForm.labelTransferStatus.Text)
         MainForm.Hide()
@@ -62,6 +62,29 @@ Public Class ContotomTests
 
         Assert.False(System.IO.File.Exists(sDestination))
         Assert.Equal(System.Drawing.Color.Red, MainForm.labelTransferStatus.ForeColor)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutStoredKeyTheProgramIsUnlicensedAndABadKeyIsRefused()
+        Assert.Equal("", Global.Contotom.License.Key)
+        Assert.False(Global.Contotom.License.Check(""))
+        Assert.False(Global.Contotom.License.Check("ABCDEFGH-ABCDEFGH-ABCDEFGH"))
+    End Sub
+
+    <Fact>
+    Public Sub TrialWritesOnlyTheFirst30Contacts()
+        Dim sText As String = ""
+        For iLoop As Integer = 1 To 35
+            sText = sText & "BEGIN:VCARD" & vbCrLf & "FN:Contact " & iLoop & vbCrLf & "TEL:" & iLoop & vbCrLf & "END:VCARD" & vbCrLf
+        Next
+        Dim sDestination As String = System.IO.Path.GetTempFileName()
+
+        Global.Contotom.GetContacts(WriteBackup(System.Text.Encoding.UTF8.GetBytes(sText)), sDestination)
+
+        Dim asLines() As String = System.IO.File.ReadAllLines(sDestination)
+        Assert.Equal(30, asLines.Length)
+        Assert.Equal("Contact 30|30", asLines(29))
+        Assert.Contains("30", MainForm.labelTransferStatus.Text)
     End Sub
 
 End Class
