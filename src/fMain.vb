@@ -52,7 +52,7 @@ Public Class fMain
             Else
                 ' This fallback is used only until a source has been picked once and its folder
                 ' saved.
-                defaultDirectory.InitialDirectory = "%HOMEDRIVE%\Documents And Settings\%USERNAME%\Application Data\Nokia\ContentCopier"
+                defaultDirectory.InitialDirectory = Environment.ExpandEnvironmentVariables("%HOMEDRIVE%\Documents And Settings\%USERNAME%\Application Data\Nokia\ContentCopier")
             End If
             defaultDirectory.Filter = "All files (*.*)|*.*|nbu files (*.nbu)|*.nbu|nfc files (*.nfc)|*.nfc"
             defaultDirectory.FilterIndex = 1
@@ -129,12 +129,12 @@ Public Class fMain
             End If
 
             Call CheckFiles()
+            Me.buttonStart.Enabled = False
             ' GetContacts runs on the UI thread. DoEvents lets pending paints happen before the
             ' form stops responding.
             System.Windows.Forms.Application.DoEvents()
             ' Locking every button keeps clicks handled during DoEvents from starting a second
             ' transfer or changing paths mid-run.
-            Me.buttonStart.Enabled = False
             Me.buttonExit.Enabled = False
             Me.buttonBrowseSource.Enabled = False
             Me.buttonBrowseDestination.Enabled = False
@@ -149,6 +149,10 @@ Public Class fMain
 
             Call GetContacts(Me.txtSourceFile.Text, Me.txtDestinationFile.Text)
 
+        Catch ex As Exception
+            MsgBox("Error occurred." & vbCrLf & ex.ToString(), MsgBoxStyle.Critical)
+        Finally
+            ' Runs after a failed transfer too, so the form stays usable.
             Me.buttonStart.Enabled = True
             Me.buttonExit.Enabled = True
             Me.buttonBrowseSource.Enabled = True
@@ -157,9 +161,6 @@ Public Class fMain
             Me.buttonHelp.Enabled = True
             Me.buttonCheckUpdate.Enabled = True
             Me.buttonLicense.Enabled = True
-
-        Catch ex As Exception
-            MsgBox("Error occurred." & vbCrLf & ex.ToString(), MsgBoxStyle.Critical)
         End Try
     End Sub
 
