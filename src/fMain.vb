@@ -36,8 +36,7 @@ Public Class fMain
 
     Private Sub buttonBrowseSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonBrowseSource.Click
         Try
-            Dim format As System.IO.Stream = Nothing
-            Dim defaultDirectory As New OpenFileDialog
+            Dim sourceFileDialog As New OpenFileDialog
             Dim i As Integer = 0
             Dim tmpDefaultSourceDirectory As String = ""
             Dim tmpDefaultSourceDirectoryArr() As String
@@ -48,19 +47,19 @@ Public Class fMain
             Me.ProgressBar1.Value = 0
 
             If Len(My.Settings.DefaultSourceDirectory) > 0 Then
-                defaultDirectory.InitialDirectory = My.Settings.DefaultSourceDirectory
+                sourceFileDialog.InitialDirectory = My.Settings.DefaultSourceDirectory
             Else
                 ' This fallback is used only until a source has been picked once and its folder
                 ' saved.
-                defaultDirectory.InitialDirectory = Environment.ExpandEnvironmentVariables("%HOMEDRIVE%\Documents And Settings\%USERNAME%\Application Data\Nokia\ContentCopier")
+                sourceFileDialog.InitialDirectory = Environment.ExpandEnvironmentVariables("%HOMEDRIVE%\Documents And Settings\%USERNAME%\Application Data\Nokia\ContentCopier")
             End If
-            defaultDirectory.Filter = "All files (*.*)|*.*|nbu files (*.nbu)|*.nbu|nfc files (*.nfc)|*.nfc"
-            defaultDirectory.FilterIndex = 1
+            sourceFileDialog.Filter = "All files (*.*)|*.*|nbu files (*.nbu)|*.nbu|nfc files (*.nfc)|*.nfc"
+            sourceFileDialog.FilterIndex = 1
             ' RestoreDirectory resets the process working directory after the dialog closes.
-            defaultDirectory.RestoreDirectory = True
+            sourceFileDialog.RestoreDirectory = True
 
-            If defaultDirectory.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Me.txtSourceFile.Text = defaultDirectory.FileName
+            If sourceFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Me.txtSourceFile.Text = sourceFileDialog.FileName
 
 
                 ' Everything but the last path segment is kept, each with a trailing backslash, so
